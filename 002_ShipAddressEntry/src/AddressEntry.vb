@@ -5,7 +5,7 @@ Imports CommonShip
 Imports System.Text
 
 Imports CommonCode
-Imports System.Data.OleDb
+Imports System.Data.Common
 Imports FedExWeb
 Imports EndiciaWeb
 
@@ -174,7 +174,7 @@ Public Class AddressEntry
     End Function
 
     Private Function load_Contact(ByVal obj As _baseContact) As Boolean
-        Dim dreader As OleDbDataReader = Nothing
+        Dim dreader As DbDataReader = Nothing
         clear_Form()
 
         If 0 < obj.ContactID Then
@@ -184,7 +184,7 @@ Public Class AddressEntry
         load_Contact = read_ContactObject(obj, True)
     End Function
     Private Function load_Country() As Boolean
-        Dim dreader As OleDbDataReader
+        Dim dreader As DbDataReader
 
         load_Country = False
 
@@ -249,7 +249,7 @@ Public Class AddressEntry
     ''' <summary>
     ''' Reads one row and always closes the reader, even when there is no row.
     ''' </summary>
-    Private Function read_Contact(ByVal dreader As OleDbDataReader) As Boolean
+    Private Function read_Contact(ByVal dreader As DbDataReader) As Boolean
         read_Contact = dreader.Read
 
         If read_Contact Then
@@ -604,7 +604,7 @@ Public Class AddressEntry
     End Function
 
     Private Function load_CityStateList(ByVal zipcode As String) As Boolean
-        Dim dreader As OleDbDataReader = Nothing
+        Dim dreader As DbDataReader = Nothing
         Dim ListCount As Int32 = 0
 
         ' When a multi-row list is already loaded, no new lookup is made. The list stays visible
