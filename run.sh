@@ -1,7 +1,7 @@
 #!/bin/bash
 # Builds the suite, starts what the programs need from stubs/ and then runs one of them:
 #   ./run.sh 001 | 002 | 003   start that program (in X: DISPLAY set, or under xvfb-run -a)
-#   ./run.sh test              run every test (under its own Xvfb)
+#   ./run.sh test [args]       run every test (under its own Xvfb); args go to dotnet test
 # The working folder run/ holds the SQLite stand-ins for the .mdb files, the carrier stand-in
 # server's log and browser.log, the URLs the browser stand-in was asked to open.
 set -e
@@ -33,6 +33,6 @@ case "$1" in
     001) mono "$top/001_DropOff/src/$bin/DropOff.exe" ;;
     002) mono "$top/002_ShipAddressEntry/src/$bin/ShipAddressEntry.exe" ;;
     003) mono "$top/003_UPSWeb/src/$bin/UPSWeb.exe" ;;
-    test) xvfb-run -a dotnet test "$top/Suite.sln" --no-build ;;
+    test) shift; xvfb-run -a dotnet test "$top/Suite.sln" --no-build "$@" ;;
     *) echo "usage: $0 001|002|003|test" >&2; exit 2 ;;
 esac
