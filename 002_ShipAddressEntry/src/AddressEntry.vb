@@ -1162,6 +1162,7 @@ Public Class AddressEntry
 
     Private Sub txtPhone_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPhone.KeyDown
         Try
+            If Keys.Return = e.KeyCode AndAlso autofill_Phone(txtPhone.Text) Then set_ButtonsState()
             ' This is the same toggle as picSearch_OnOff_fromEnterKey, written out here because
             ' that method takes a TextBox and txtPhone is a MaskedTextBox.
             If Keys.Return = e.KeyCode AndAlso (objFormProperties.IsShow_AddressMatches And 0 = txtPhone.Text.Length) Then
@@ -1337,6 +1338,7 @@ Public Class AddressEntry
 
     Private Sub cmdApply_State()
         Try
+            If validate_ContactOnForm(True) Then cmdApply_Execute()
         Catch ex As Exception
             _MsgBox.ErrorMessage(ex, "Failed to save the Address...", "")
         End Try
@@ -1344,7 +1346,7 @@ Public Class AddressEntry
 
     Private Sub cmdApply_Execute()
         If isChanged_ContactObject(objContact) Then
-            If save_Contact(objContact) Then Call form_Close()
+            If create_ContactObject(objContact) AndAlso save_Contact(objContact) Then Call form_Close()
         Else
             Call form_Close()
         End If
@@ -1466,7 +1468,7 @@ Public Class AddressEntry
                             filter_AddressMatches(String.Format("[Zip] Like '{0}%'", txtZip.Text.Replace("'", "''")))
                         End If
                     Case picSearchPhone.Name
-                        If Not 0 = txtPhone.Text.Length Then filter_AddressMatches(String.Format("[Phone] Like '{0}%'", txtPhone.Text.Replace("-", "''")))
+                        If Not 0 = txtPhone.Text.Length Then filter_AddressMatches(String.Format("[Phone] Like '{0}%'", txtPhone.Text.Replace("'", "''")))
                     Case picSearchAccountNo.Name
                         ' An empty account box lists every contact that has an account number.
                         If 0 = txtAccountNo.Text.Length Then

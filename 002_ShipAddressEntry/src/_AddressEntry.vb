@@ -88,6 +88,12 @@ Public Module _AddressEntry
   ''' False only when an exception is thrown while setting the mask.
   ''' </summary>
   Public Function Get_PhoneMask_USA(ByRef phone As MaskedTextBox) As Boolean
+    ' Under Mono, setting Mask empties the box and raises TextChanged, which calls this again: the
+    ' nested call is skipped and the typed text is put back under the new mask.
+    Static isSettingMask As Boolean
+    If isSettingMask Then Return True
+    Dim typed As String = phone.Text
+    isSettingMask = True
     Try
       ' Dashes are stripped before counting, so "555-12" counts 5 and gets "###-###". Ten or more
       ' characters leave the mask unchanged.
@@ -112,9 +118,15 @@ Public Module _AddressEntry
         Case 9
           phone.Mask = "###-###-####"
       End Select
+      If phone.Text <> typed Then
+        phone.Text = typed
+        phone.SelectionStart = phone.Text.Length
+      End If
       Return True
     Catch ex As Exception
       Return False
+    Finally
+      isSettingMask = False
     End Try
   End Function
 

@@ -57,14 +57,12 @@ Namespace CommonCode
         End Sub
 
         ''' <summary>
-        ''' The characters typed into the box, without the mask's literals and prompts.
+        ''' The text typed into the box with the mask's literals but none of its prompts:
+        ''' "315-555-01" for a phone mask filled that far.
         ''' </summary>
         Public Function MaskedTextBox_TextOnly(ByVal mtb As MaskedTextBox) As String
-            Dim format As MaskFormat = mtb.TextMaskFormat
-            If MaskFormat.ExcludePromptAndLiterals = format Then Return mtb.Text
-            mtb.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-            MaskedTextBox_TextOnly = mtb.Text
-            mtb.TextMaskFormat = format
+            If mtb.MaskedTextProvider Is Nothing Then Return mtb.Text
+            Return mtb.MaskedTextProvider.ToString(False, True)
         End Function
 
         Public Function MaskedTextBox_IsTheSameWith(ByVal mtb As MaskedTextBox, ByVal value As String, ByVal isCaseSensitive As Boolean) As Boolean

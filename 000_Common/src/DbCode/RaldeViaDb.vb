@@ -9,7 +9,7 @@ Namespace DbCode
         Private Const ContactColumns As String = "[Name], [FName], [LName], [Addr1], [Addr2], [City], [State], [Zip], [Phone], [Fax], [Residential], [EMail], [Country], [AR], [Class], [CellPhone], [CellProvider], [CellDomain], [UniqueID], [CreatedOn]"
 
         Public Function CountryLookup_GetCountry(ByRef dreader As DbDataReader) As Boolean
-            Return Read(path2db, "Select [Country] From CountryLookup Order by [Country]", dreader)
+            Return _SQLite.Read(path2db, "Select [Country] From CountryLookup Order by [Country]", dreader)
         End Function
 
         ''' <summary>
@@ -17,7 +17,7 @@ Namespace DbCode
         ''' </summary>
         Public Function Contacts_GetAddress(ByVal obj As _baseContact) As Boolean
             Dim dreader As DbDataReader = Nothing
-            If Read(path2db, String.Concat("Select ", ContactColumns, " From Contacts Where [ID] = @ID"), dreader, "@ID", obj.ContactID) Then
+            If _SQLite.Read(path2db, String.Concat("Select ", ContactColumns, " From Contacts Where [ID] = @ID"), dreader, "@ID", obj.ContactID) Then
                 If dreader.Read Then
                     With obj
                         .CompanyName = Text(dreader, "Name") : .FName = Text(dreader, "FName") : .LName = Text(dreader, "LName")
@@ -37,7 +37,7 @@ Namespace DbCode
         End Function
 
         Public Function Contacts_AddNew(ByVal obj As _baseContact) As Boolean
-            Return Execute(path2db, String.Concat("Insert Into Contacts (", ContactColumns, ") Values (@Name, @FName, @LName, @Addr1, @Addr2, @City, @State, @Zip, @Phone, @Fax, @Residential, @EMail, @Country, @AR, @Class, @CellPhone, @CellProvider, @CellDomain, @UniqueID, @CreatedOn)"), ContactValues(obj))
+            Return _SQLite.Execute(path2db, String.Concat("Insert Into Contacts (", ContactColumns, ") Values (@Name, @FName, @LName, @Addr1, @Addr2, @City, @State, @Zip, @Phone, @Fax, @Residential, @EMail, @Country, @AR, @Class, @CellPhone, @CellProvider, @CellDomain, @UniqueID, @CreatedOn)"), ContactValues(obj))
         End Function
 
         ''' <summary>
@@ -46,7 +46,7 @@ Namespace DbCode
         Public Function Contacts_Update(ByVal obj As _baseContact, ByVal isShowMsg As Boolean) As Boolean
             Dim values As New List(Of Object)(ContactValues(obj))
             values.AddRange(New Object() {"@ID", obj.ContactID})
-            Contacts_Update = Execute(path2db, "Update Contacts Set [Name] = @Name, [FName] = @FName, [LName] = @LName, [Addr1] = @Addr1, [Addr2] = @Addr2, [City] = @City, [State] = @State, [Zip] = @Zip, [Phone] = @Phone, [Fax] = @Fax, [Residential] = @Residential, [EMail] = @EMail, [Country] = @Country, [AR] = @AR, [Class] = @Class, [CellPhone] = @CellPhone, [CellProvider] = @CellProvider, [CellDomain] = @CellDomain, [UniqueID] = @UniqueID, [CreatedOn] = @CreatedOn Where [ID] = @ID", values.ToArray)
+            Contacts_Update = _SQLite.Execute(path2db, "Update Contacts Set [Name] = @Name, [FName] = @FName, [LName] = @LName, [Addr1] = @Addr1, [Addr2] = @Addr2, [City] = @City, [State] = @State, [Zip] = @Zip, [Phone] = @Phone, [Fax] = @Fax, [Residential] = @Residential, [EMail] = @EMail, [Country] = @Country, [AR] = @AR, [Class] = @Class, [CellPhone] = @CellPhone, [CellProvider] = @CellProvider, [CellDomain] = @CellDomain, [UniqueID] = @UniqueID, [CreatedOn] = @CreatedOn Where [ID] = @ID", values.ToArray)
             If Contacts_Update And isShowMsg Then CommonMsgBox._MyMsgBox.Informational("Contact was updated successfully !", "Success !")
         End Function
 
@@ -55,7 +55,7 @@ Namespace DbCode
         ''' </summary>
         Public Function Contacts_GetContactID(ByVal obj As _baseContact) As Boolean
             Dim dreader As DbDataReader = Nothing
-            If Read(path2db, "Select [ID] From Contacts Where [UniqueID] = @UniqueID Order by [ID] Desc", dreader, "@UniqueID", obj.UniqueID) Then
+            If _SQLite.Read(path2db, "Select [ID] From Contacts Where [UniqueID] = @UniqueID Order by [ID] Desc", dreader, "@UniqueID", obj.UniqueID) Then
                 If dreader.Read Then
                     obj.ContactID = CLng(dreader.Item(0))
                     Contacts_GetContactID = True

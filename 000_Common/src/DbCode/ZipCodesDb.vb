@@ -9,7 +9,7 @@ Namespace DbCode
         ''' Columns 0, 1 and 2 are city, state and zip, one row per city the zip serves.
         ''' </summary>
         Public Function GetCityState(ByVal zipcode As String, ByRef dreader As DbDataReader) As Boolean
-            Return Read(path2db, "Select [City], [State], [Zip] From ZipCodes Where [Zip] = @Zip Order by [City]", dreader, "@Zip", zipcode)
+            Return _SQLite.Read(path2db, "Select [City], [State], [Zip] From ZipCodes Where [Zip] = @Zip Order by [City]", dreader, "@Zip", zipcode)
         End Function
     End Module
 
