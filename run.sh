@@ -20,6 +20,7 @@ ln -sf RaldeVia_DropOffPackages.mdb 'c:\raldevia\RaldeVia_DropOffPackages.mdb'
 mono "$top/stubs/CarrierServer/$bin/CarrierServer.exe" > carrier.log 2>&1 &
 server=$!
 place="$run/browser/https:/www.google.com/maps/place"
+fusermount -u "$place" 2>/dev/null || true
 /usr/bin/python3 "$top/stubs/browser/browser.py" "$run/browser" "$run/browser.log" &
 trap 'kill $server 2>/dev/null; fusermount -u "$place" 2>/dev/null' EXIT
 for i in $(seq 50); do
@@ -28,11 +29,14 @@ for i in $(seq 50); do
 done
 export PATH="$run/browser:$PATH"
 export STUB_RUN="$run"
+# The store's amounts are dollars: Mono takes the currency from the locale.
+export LANG=en_US.UTF-8
 
 case "$1" in
     001) mono "$top/001_DropOff/src/$bin/DropOff.exe" ;;
     002) mono "$top/002_ShipAddressEntry/src/$bin/ShipAddressEntry.exe" ;;
     003) mono "$top/003_UPSWeb/src/$bin/UPSWeb.exe" ;;
-    test) shift; xvfb-run -a dotnet test "$top/Suite.sln" --no-build "$@" ;;
+    # -noreset: Xvfb would reset whenever its last client leaves, failing the next one to connect.
+    test) shift; xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" dotnet test "$top/Suite.sln" --no-build "$@" ;;
     *) echo "usage: $0 001|002|003|test" >&2; exit 2 ;;
 esac

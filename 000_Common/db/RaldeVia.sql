@@ -7,3 +7,8 @@ CREATE TABLE Contacts (
 
 CREATE TABLE CountryLookup (Country TEXT PRIMARY KEY);
 INSERT INTO CountryLookup VALUES ('United States'), ('Canada'), ('Mexico'), ('Puerto Rico'), ('United Kingdom'), ('Germany'), ('Russia');
+
+-- The store itself: its name and address head the drop-off reports, and its country picks the
+-- postal carrier (Canada Post in Canada, USPS elsewhere).
+CREATE TABLE StoreOwner (Name TEXT, Addr1 TEXT, City TEXT, State TEXT, Zip TEXT, Country TEXT);
+INSERT INTO StoreOwner VALUES ('Main Street Pack & Ship', '120 Genesee St', 'Utica', 'NY', '13502', 'United States');

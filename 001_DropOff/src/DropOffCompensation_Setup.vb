@@ -6,7 +6,7 @@ Imports CommonCode.sqlUpdate
 
 Imports CommonMsgBox._MyMsgBox
 
-Imports System.Data.OleDb
+Imports System.Data.Common
 
 Imports DbCode.RaldeVia_DropOffPackagesDb
 
@@ -28,7 +28,7 @@ Public Class DropOffCompensation_Setup
     End Sub
 
     Private Sub load_CompensationValues()
-        Dim dr As OleDbDataReader = Nothing
+        Dim dr As DbDataReader = Nothing
 
         If Read_CompensationSetup(dr) Then
 

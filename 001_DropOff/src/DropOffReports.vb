@@ -4,7 +4,7 @@ Imports DbCode.RaldeVia_DropOffPackagesDb
 Imports DbCode.ReportsDb
 Imports RaldeViaReports._LocalReport
 
-Imports System.Data.OleDb
+Imports System.Data.Common
 
 ''' <summary>
 ''' Each link opens the preview dialog first. A result of 3 (Cancel) exits before any parameters or
@@ -225,7 +225,7 @@ Public Class DropOffReports
     '---------------------------------------------------------------------------------------------------
     Private Sub add_CustomerNames()
         '
-        Dim dr_addCustomer As OleDbDataReader = Nothing
+        Dim dr_addCustomer As DbDataReader = Nothing
         '
         cmbCustomerName.Items.Clear()
         '

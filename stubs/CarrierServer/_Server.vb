@@ -25,6 +25,8 @@ Module _Server
                 Select Case path.Split("/"c)(1)
                     Case "fedex" : answerText = _FedEx.Answer(path, body, status)
                     Case "endicia" : answerText = _Endicia.Answer(path, body, status)
+                    Case "ups" : answerText = _UPS.Answer(path, body, status)
+                    Case "dhl" : answerText = _DHL.Answer(path, body, status)
                     Case Else
                         status = 404
                         answerText = "No service at " & path

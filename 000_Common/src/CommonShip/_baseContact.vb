@@ -36,6 +36,12 @@ Namespace CommonShip
         Public CellCarrier As String
         Public CellDomain As String
         Public CellPhone As String
+
+        Public ReadOnly Property CityStateZip As String
+            Get
+                Return String.Format("{0}, {1} {2}", City, State, Zip)
+            End Get
+        End Property
     End Class
 
 End Namespace
