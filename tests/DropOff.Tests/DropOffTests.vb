@@ -257,6 +257,29 @@ Public Class DropOffTests
     End Sub
 
     <Fact>
+    Public Sub Reports_RememberDates_RestoresTheCheckedDateOnTheNextOpening()
+        Dim manager = Open_Manager()
+        Dim restored As Date = Nothing
+
+        Run_Modal(Sub() manager.cmdReports.PerformClick(),
+            Sub(f)
+                Dim reports = CType(f, DropOffReports)
+                reports.chkRemeberDates.Checked = True
+                reports.dtpFrom.Checked = True
+                reports.dtpFrom.Value = New Date(2026, 3, 5)
+                reports.Close()
+            End Sub)
+        Run_Modal(Sub() manager.cmdReports.PerformClick(),
+            Sub(f)
+                Dim reports = CType(f, DropOffReports)
+                If reports.dtpFrom.Checked Then restored = reports.dtpFrom.Value.Date
+                reports.Close()
+            End Sub)
+
+        Assert.Equal(New Date(2026, 3, 5), restored)
+    End Sub
+
+    <Fact>
     Public Sub Reports_PreviewDialogCancel_RunsNoReport()
         Dim manager = Open_Manager()
 
