@@ -36,15 +36,19 @@ Public Module _TestSupport
         Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 50}
         Dim deadline As Date = Date.Now.AddSeconds(30)
+        Dim close_All As Action =
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                    f.DialogResult = DialogResult.Cancel
+                Next
+            End Sub
         AddHandler timer.Tick,
             Sub()
                 ' A dialog left open by a broken step is closed, so the test fails instead of hanging.
                 If Date.Now > deadline Then
                     seen.Add("timed out")
                     deadline = Date.MaxValue
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                        f.DialogResult = DialogResult.Cancel
-                    Next
+                    close_All()
                 End If
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                     If f.Modal AndAlso f.Visible AndAlso handled.Add(f) Then
@@ -60,9 +64,7 @@ Public Module _TestSupport
                                     Catch ex As Exception
                                         ' A failed step closes every dialog; its failure is thrown once the action returns.
                                         failure = If(failure, ex)
-                                        For Each open As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                            open.DialogResult = DialogResult.Cancel
-                                        Next
+                                        close_All()
                                     End Try
                                 End Sub))
                         Else
