@@ -31,6 +31,7 @@ export PATH="$run/browser:$PATH"
 export STUB_RUN="$run"
 # The store's amounts are dollars: Mono takes the currency from the locale.
 export LANG=en_US.UTF-8
+export FONTCONFIG_FILE="$top/fonts.conf"
 
 case "$1" in
     001) mono "$top/001_DropOff/src/$bin/DropOff.exe" ;;

@@ -344,11 +344,9 @@ Public Class AddressEntry
         If 0 = cmbCountry.Text.Length Then
             If isShowMsg Then Exclamational("'Country' is a required field !", "Information Required !")
             Exit Function
-        ElseIf 0 = txtCompanyName.Text.Length Then
-            If 0 = txtFirstName.Text.Length Or 0 = txtLastName.Text.Length Then
-                If isShowMsg Then Exclamational("'Name' is a required field !", "Information Required !")
-                Exit Function
-            End If
+        ElseIf 0 = txtCompanyName.Text.Length AndAlso (0 = txtFirstName.Text.Length Or 0 = txtLastName.Text.Length) Then
+            If isShowMsg Then Exclamational("'Name' is a required field !", "Information Required !")
+            Exit Function
         ElseIf 0 = txtAddr1.Text.Length Then
             If isShowMsg Then Exclamational("'Address 1' is a required field !", "Information Required !")
             Exit Function
@@ -929,7 +927,7 @@ Public Class AddressEntry
                         Dim expression As String = String.Empty
 
                         If picSearchPhone.BorderStyle = BorderStyle.Fixed3D Then
-                            expression = txtPhone.Text
+                            expression = MaskedTextBox_TextOnly(txtPhone)
 
                             If 10 < expression.Length AndAlso "-" = txtPhone.Text.Substring(expression.Length - 1) Then expression = txtPhone.Text.Substring(0, expression.Length - 1)
 
@@ -1468,7 +1466,7 @@ Public Class AddressEntry
                             filter_AddressMatches(String.Format("[Zip] Like '{0}%'", txtZip.Text.Replace("'", "''")))
                         End If
                     Case picSearchPhone.Name
-                        If Not 0 = txtPhone.Text.Length Then filter_AddressMatches(String.Format("[Phone] Like '{0}%'", txtPhone.Text.Replace("'", "''")))
+                        If Not 0 = txtPhone.Text.Length Then filter_AddressMatches(String.Format("[Phone] Like '{0}%'", MaskedTextBox_TextOnly(txtPhone).Replace("'", "''")))
                     Case picSearchAccountNo.Name
                         ' An empty account box lists every contact that has an account number.
                         If 0 = txtAccountNo.Text.Length Then

@@ -33,8 +33,11 @@ Public Class AddressEntryTests
     End Function
 
     Private Shared Sub Type(ByVal box As MaskedTextBox, ByVal digits As String)
+        ' Each key reaches the box as the window message a keyboard sends, so the box's own
+        ' editing places it (Chr(8) is Backspace).
         For Each c As Char In digits
-            box.Text &= c
+            Dim m As Message = Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)
+            box.GetType().GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {m})
         Next
     End Sub
 
@@ -82,6 +85,7 @@ Public Class AddressEntryTests
                 Dim form = CType(f, AddressEntry)
                 form.cmbCountry.Text = "" : form.cmdSaveAsNew.PerformClick()
                 form.cmbCountry.Text = "United States" : form.cmdSaveAsNew.PerformClick()
+                form.txtFirstName.Text = "Ann" : form.txtLastName.Text = "Lee" : form.cmdSaveAsNew.PerformClick()
                 form.txtCompanyName.Text = "Acme, Inc" : form.cmdSaveAsNew.PerformClick()
                 Raise(form.txtCompanyName, "LostFocus", EventArgs.Empty)
                 Assert.True(form.optCommercial.Checked)
@@ -92,7 +96,8 @@ Public Class AddressEntryTests
             End Sub)
 
         Assert.Equal({"Search Address", "Information Required !: 'Country' is a required field !", "Information Required !: 'Name' is a required field !",
-                      "Information Required !: 'Address 1' is a required field !", "Information Required !: 'City' is a required field !",
+                      "Information Required !: 'Address 1' is a required field !", "Information Required !: 'Address 1' is a required field !",
+                      "Information Required !: 'City' is a required field !",
                       "Information Required !: 'State' is a required field !", "Information Required !: 'Zip Code' is a required field !",
                       "Success !: New contact was added successfully !"}, seen)
         Assert.Equal("Canada", Saved(obj.ContactID).Country)
@@ -263,7 +268,7 @@ Public Class AddressEntryTests
     End Sub
 
     <Fact>
-    Public Sub EnterKey_AppliesTheValidatedForm_AndLoadsASinglePhoneMatch()
+    Public Sub EnterKey_AppliesTheValidatedForm_AndLoadsASinglePhoneMatch_FoundFromItsFirstDigits()
         Dim acme = Seed("Acme Corp", "1 Main St", "Utica", "13502", "315-555-0100")
         Dim obj As New _baseContact
         Dim seen = Show(obj,
@@ -271,11 +276,16 @@ Public Class AddressEntryTests
                 Dim form = CType(f, AddressEntry)
                 Raise(form.picSearchPhone, "Click", EventArgs.Empty)
                 Raise(form.txtPhone, "GotFocus", EventArgs.Empty)
-                Type(form.txtPhone, "3155550100")
+                ' A number typed, erased and typed again keeps the full mask; its first six digits
+                ' already find the contact.
+                Type(form.txtPhone, "3155550100" & New String(ChrW(8), 12) & "315555")
+                Assert.Equal("Address Matches (1):", form.grbAddressMatches.Text)
+                Type(form.txtPhone, "0100")
                 Raise(form.txtPhone, "KeyDown", New KeyEventArgs(Keys.Return))
                 Assert.Equal({"Acme Corp", "1 Main St"}, {form.txtCompanyName.Text, form.txtAddr1.Text})
 
                 Fill(form, "New Co", "5 Oak St", "", "NY", "13502")
+                Type(form.txtFax, "3155550199" & New String(ChrW(8), 12))
                 Raise(form.txtAddr1, "KeyDown", New KeyEventArgs(Keys.Return))
                 form.txtCity.Text = "Utica"
                 Raise(form.txtAddr1, "KeyDown", New KeyEventArgs(Keys.Return))
@@ -284,7 +294,7 @@ Public Class AddressEntryTests
             Answer(DialogResult.OK))
         Assert.Equal({"Search Address", "Information Required !: 'City' is a required field !", "Success !: Existing contact was updated successfully !"}, seen)
         Assert.True(result)
-        Assert.Equal({"New Co", "5 Oak St"}, {Saved(acme.ContactID).CompanyName, Saved(acme.ContactID).Addr1})
+        Assert.Equal({"New Co", "5 Oak St", ""}, {Saved(acme.ContactID).CompanyName, Saved(acme.ContactID).Addr1, Saved(acme.ContactID).Fax})
     End Sub
 
 End Class

@@ -57,12 +57,13 @@ Namespace CommonCode
         End Sub
 
         ''' <summary>
-        ''' The text typed into the box with the mask's literals but none of its prompts:
-        ''' "315-555-01" for a phone mask filled that far.
+        ''' The text typed into the box with the mask's literals but none of its prompts, up to the
+        ''' last character typed: "315-555-01" for a phone mask filled that far, "" for an empty box.
         ''' </summary>
         Public Function MaskedTextBox_TextOnly(ByVal mtb As MaskedTextBox) As String
-            If mtb.MaskedTextProvider Is Nothing Then Return mtb.Text
-            Return mtb.MaskedTextProvider.ToString(False, True)
+            Dim provider As System.ComponentModel.MaskedTextProvider = mtb.MaskedTextProvider
+            If provider Is Nothing Then Return mtb.Text
+            Return provider.ToString(True, False, True, 0, provider.LastAssignedPosition + 1)
         End Function
 
         Public Function MaskedTextBox_IsTheSameWith(ByVal mtb As MaskedTextBox, ByVal value As String, ByVal isCaseSensitive As Boolean) As Boolean
