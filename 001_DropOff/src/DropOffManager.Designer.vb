@@ -36,6 +36,7 @@ Partial Class DropOffManager
         Me.cmdReports = New System.Windows.Forms.Button
         Me.cmdSetup = New System.Windows.Forms.Button
         Me.cmdExit = New System.Windows.Forms.Button
+        Me.chkAir = New System.Windows.Forms.CheckBox
         Me.grbCustomer.SuspendLayout()
         Me.grbCarrier.SuspendLayout()
         Me.SuspendLayout()
@@ -207,12 +208,24 @@ Partial Class DropOffManager
         Me.cmdExit.Text = "Exit"
         Me.cmdExit.UseVisualStyleBackColor = True
         '
+        'chkAir
+        '
+        Me.chkAir.AutoSize = True
+        Me.chkAir.Font = New System.Drawing.Font("Arial Narrow", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkAir.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.chkAir.Location = New System.Drawing.Point(22, 353)
+        Me.chkAir.Name = "chkAir"
+        Me.chkAir.TabIndex = 7
+        Me.chkAir.Text = "UPS / Other by Air"
+        Me.chkAir.UseVisualStyleBackColor = True
+        '
         'DropOffManager
         '
         Me.AcceptButton = Me.cmdDropOff
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(446, 402)
+        Me.Controls.Add(Me.chkAir)
         Me.Controls.Add(Me.cmdExit)
         Me.Controls.Add(Me.cmdSetup)
         Me.Controls.Add(Me.cmdReports)
@@ -223,12 +236,14 @@ Partial Class DropOffManager
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "DropOffManager"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Drop Off Manager"
         Me.grbCustomer.ResumeLayout(False)
         Me.grbCustomer.PerformLayout()
         Me.grbCarrier.ResumeLayout(False)
         Me.grbCarrier.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
     Friend WithEvents grbCustomer As System.Windows.Forms.GroupBox
@@ -245,4 +260,5 @@ Partial Class DropOffManager
     Friend WithEvents cmdReports As System.Windows.Forms.Button
     Friend WithEvents cmdSetup As System.Windows.Forms.Button
     Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents chkAir As System.Windows.Forms.CheckBox
 End Class

@@ -31,9 +31,10 @@ Public Class DropOffManager
         Try
             Dim opt As RadioButton = grbCarrier.Controls.OfType(Of RadioButton).First(Function(x) x.Checked)
             Dim carrierName As String = If(optFedExAir.Checked Or optFedExGround.Checked, "FedEx", opt.Text)
-            ' DHL takes air packages only (its ground compensation is always 0) and FedEx has an
-            ' option for each; the other carriers' packages go by ground.
-            Dim isGround As Boolean = Not (optDHL.Checked Or optFedExAir.Checked)
+            ' DHL takes air packages only (its ground compensation is always 0), FedEx has an
+            ' option for each, UPS and Other go by air when chkAir is checked, USPS and Canada Post
+            ' by ground.
+            Dim isGround As Boolean = Not (optDHL.Checked Or optFedExAir.Checked Or (chkAir.Checked And (optUPS.Checked Or optOther.Checked)))
             ' A package left without a name is stored with a NULL CustomerName.
             Dim customerName As String = If(0 = txtCustomerName.Text.Trim.Length, Nothing, txtCustomerName.Text.Trim)
             Dim compensation As Double = 0

@@ -79,6 +79,11 @@ Public Class DropOffTests
         Assert.Equal({"Added Successfully !: FedEx Ground package of Joe's Shop was dropped off, compensation $1.00."}, seen.ToArray)
         Assert.Equal({"Joe's Shop|FedEx|True|1|" & Today() & "|"}, Packages())
         Assert.Equal("", manager.txtCustomerName.Text)
+
+        manager.chkAir.Checked = True
+        Drop_Off(manager, "Ann", manager.optUPS)
+        Drop_Off(manager, "Bob", manager.optUSPS)
+        Assert.Equal({"Ann|UPS|False|1.25|" & Today() & "|", "Bob|USPS|True|0|" & Today() & "|"}, Packages().Skip(1))
     End Sub
 
     <Fact>
@@ -112,11 +117,14 @@ Public Class DropOffTests
     Public Sub CompensationSetup_Save_StoresEachCarrier_AndRewritesEarlierPackages()
         Dim manager = Open_Manager()
         Drop_Off(manager, "Ann", manager.optUPS)
+        manager.chkAir.Checked = True
+        Drop_Off(manager, "Bob", manager.optUPS)
         Dim shown As New List(Of String)
 
         Dim seen = Run_Modal(Sub() manager.cmdSetup.PerformClick(),
             Sub(f)
                 Dim setup = CType(f, DropOffCompensation_Setup)
+                Assert.True(Screen.PrimaryScreen.Bounds.Contains(setup.Bounds))
                 shown.Add(setup.txtFedExAirComp.Text)
                 ' Leaving a box re-formats it: "abc" is no amount.
                 setup.txtUPSAirComp.Text = "abc"
@@ -134,7 +142,7 @@ Public Class DropOffTests
         Assert.Equal({"Drop Off Compensation Setup", "Saved!: Successful !!!", "Updated!: Previous Package Compensations were updated Successfully !!!"}, seen.ToArray)
         Assert.Equal({"$1.50", "$0.00", "$2.50"}, shown.ToArray)
         Assert.Equal({"DHL|2|0", "FedEx|1.5|1", "Other|0.5|0.5", "UPS|0|2.5"}, Rows("RaldeVia_DropOffPackages.mdb", "Select * From DropOff_Compensation Order by [CarrierName]"))
-        Assert.Equal({"Ann|UPS|True|2.5|" & Today() & "|"}, Packages())
+        Assert.Equal({"Ann|UPS|True|2.5|" & Today() & "|", "Bob|UPS|False|0|" & Today() & "|"}, Packages())
     End Sub
 
     <Fact>
