@@ -67,6 +67,7 @@ Public Class DropOffCompensation_Setup
                         txtOtherGroundComp.Text = groundComp.ToString("C")
                 End Select
             Loop
+            dr.Close()
         End If
     End Sub
 
@@ -98,7 +99,7 @@ Public Class DropOffCompensation_Setup
         Const PREF As String = "CarrierName = "
         With sqlUD
             .Qry_UPDATE("AirCompensation", aircomp.Replace("$", ""), .NUM_, True, False, "DropOff_Compensation", PREF & "'" & carriername & "'", 1)
-            qry = .Qry_UPDATE("GroundCompensation", groundcomp.Replace("$", ""), .NUM_, False, True, "UNITS", "VLUID <> 0", 1)
+            qry = .Qry_UPDATE("GroundCompensation", groundcomp.Replace("$", ""), .NUM_, False, True, "DropOff_Compensation", PREF & "'" & carriername & "'", 1)
         End With
         Return Execute(qry)
     End Function
@@ -175,12 +176,14 @@ Public Class DropOffCompensation_Setup
         Try
             If save_CarrierCompensation() Then
                 Informational("Successful !!!", "Saved!")
-            End If
 
-            ' Save also rewrites every previous package. This runs whether or not the save
-            ' succeeded and without the confirmation that cmdUpdate asks for.
-            If update_CarrierCompensation() Then
-                Informational("Previous Package Compensations were updated Successfully !!!", "Updated!")
+                ' After a good save, every previous package is rewritten too, once the user
+                ' confirms as cmdUpdate asks.
+                If Windows.Forms.DialogResult.Yes = Questional("All Compensations for the Previous Packages will be Updated. Continue?", "Update?") Then
+                    If update_CarrierCompensation() Then
+                        Informational("Previous Package Compensations were updated Successfully !!!", "Updated!")
+                    End If
+                End If
             End If
 
         Catch ex As Exception

@@ -234,6 +234,7 @@ Public Class DropOffReports
             While dr_addCustomer.Read
                 cmbCustomerName.Items.Add(CommonCode._Convert.Null2DefaultValue(dr_addCustomer("CustomerName"), ""))
             End While
+            dr_addCustomer.Close()
             '
         End If
 

@@ -390,7 +390,7 @@ Public Class AddressEntry
 
         obj.CellCarrier = SMS.cmbCellCarrier.Text
         obj.CellDomain = SMS.txtCellDomain.Text
-        obj.CellPhone = SMS.txtCellPhone.Text
+        obj.CellPhone = MaskedTextBox_TextOnly(SMS.txtCellPhone)
 
         create_ContactObject = True
     End Function
@@ -431,7 +431,7 @@ Public Class AddressEntry
 
         obj.CellCarrier = SMS.cmbCellCarrier.Text
         obj.CellDomain = SMS.txtCellDomain.Text
-        obj.CellPhone = SMS.txtCellPhone.Text
+        obj.CellPhone = MaskedTextBox_TextOnly(SMS.txtCellPhone)
 
         If 0 = obj.ContactID Then
             ' UniqueID is a 15-digit timestamp of month, day, year, hour, minute, second and
@@ -605,10 +605,10 @@ Public Class AddressEntry
         Dim dreader As DbDataReader = Nothing
         Dim ListCount As Int32 = 0
 
-        ' When a multi-row list is already loaded, no new lookup is made. The list stays visible
-        ' only while the selected row's zip equals the box.
-        If 1 < lvCityZip.Items.Count Then
-            lvCityZip.Visible = lvCityZip.SelectedItems(0).SubItems(2).Text = txtZip.Text
+        ' When a multi-row list is already loaded for this zip, it is shown again with no new
+        ' lookup. Any other zip is looked up afresh.
+        If 1 < lvCityZip.Items.Count AndAlso lvCityZip.Items(0).SubItems(2).Text = zipcode Then
+            lvCityZip.Visible = True
         Else
             list_Clear()
 
@@ -625,6 +625,7 @@ Public Class AddressEntry
 
                     ListCount += 1
                 End While
+                dreader.Close()
 
                 ' A single result is applied straight to City, State and Zip. The list appears
                 ' only when the zip maps to more than one city, and the return value makes
@@ -1222,8 +1223,8 @@ Public Class AddressEntry
             Dim sql2exe As String = String.Empty
 
             ' The last-name query loads dtable only when company autocomplete has not already done
-            ' so. Its WHERE clause still filters on Name.
-            If objFormProperties.IsShow_AddressMatches And Not objFormProperties.IsAutoComplete_CompanyName Then
+            ' so, as it does only with the company box shown. Its WHERE clause still filters on Name.
+            If objFormProperties.IsShow_AddressMatches And Not (objFormProperties.IsShow_CompanyName And objFormProperties.IsAutoComplete_CompanyName) Then
                 sql2exe = "Select [ID], [LName], [FName], [Name], [Addr1], [Addr2], [City], [State], [Zip], [Phone], [Fax], [Residential], [EMail], [Country], [AR], [Class], [CellPhone], [CellProvider], [CellDomain] From Contacts Where [Name] is Not NULL And [Name] <> '' Order by [Name]"
 
                 autofill_LastName = autofill_TextBox(txtLastName, sql2exe, dtable)

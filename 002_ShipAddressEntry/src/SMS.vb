@@ -83,14 +83,17 @@ Public Class SMS
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Try
             ' Dashes are stripped so a masked number such as 555-555-0100 counts as 10 digits.
-            If 10 = Replace(txtCellPhone.Text, "-", "").Length Then
-                ' With 10 digits but no carrier or no domain, the whole entry is cleared. Other
-                ' input is kept, and the form always closes.
+            If 10 = Replace(MaskedTextBox_TextOnly(txtCellPhone), "-", "").Length Then
+                ' With 10 digits but no carrier or no domain, the whole entry is cleared. A
+                ' complete entry is kept, and the form always closes.
                 If 0 = cmbCellCarrier.Text.Length Then
                     clear_Form()
                 ElseIf 0 = txtCellDomain.Text.Length Then
                     clear_Form()
                 End If
+            Else
+                ' A number of any other length is no cell number: the whole entry is cleared.
+                clear_Form()
             End If
 
 

@@ -114,7 +114,7 @@ Public Class DropOffTests
     End Sub
 
     <Fact>
-    Public Sub CompensationSetup_Save_StoresEachCarrier_AndRewritesEarlierPackages()
+    Public Sub CompensationSetup_Save_StoresEachCarrier_AndRewritesEarlierPackagesOnceConfirmed()
         Dim manager = Open_Manager()
         Drop_Off(manager, "Ann", manager.optUPS)
         manager.chkAir.Checked = True
@@ -137,9 +137,9 @@ Public Class DropOffTests
                 setup.cmdSave.PerformClick()
                 setup.Close()
             End Sub,
-            Answer(DialogResult.OK), Answer(DialogResult.OK))
+            Answer(DialogResult.OK), Answer(DialogResult.Yes), Answer(DialogResult.OK))
 
-        Assert.Equal({"Drop Off Compensation Setup", "Saved!: Successful !!!", "Updated!: Previous Package Compensations were updated Successfully !!!"}, seen.ToArray)
+        Assert.Equal({"Drop Off Compensation Setup", "Saved!: Successful !!!", "Update?: All Compensations for the Previous Packages will be Updated. Continue?", "Updated!: Previous Package Compensations were updated Successfully !!!"}, seen.ToArray)
         Assert.Equal({"$1.50", "$0.00", "$2.50"}, shown.ToArray)
         Assert.Equal({"DHL|2|0", "FedEx|1.5|1", "Other|0.5|0.5", "UPS|0|2.5"}, Rows("RaldeVia_DropOffPackages.mdb", "Select * From DropOff_Compensation Order by [CarrierName]"))
         Assert.Equal({"Ann|UPS|True|2.5|" & Today() & "|", "Bob|UPS|False|0|" & Today() & "|"}, Packages())

@@ -11,9 +11,10 @@ Imports Xunit
 Public Class AddressEntryTests
     Private ReadOnly folder As String = Make_Databases()
     Private result As Boolean
+    Private isShowCompanyName As Boolean = True
 
     Private Function Show(ByVal obj As _baseContact, ByVal ParamArray steps() As Action(Of Form)) As String()
-        Dim props As New _FormProperties(Nothing) With {.IsShow_AddressMatches = True, .IsShow_CompanyName = True, .IsShow_AddresType = True, .IsAutoComplete_CompanyName = True, .IsAutoComplete_LastName = True}
+        Dim props As New _FormProperties(Nothing) With {.IsShow_AddressMatches = True, .IsShow_CompanyName = isShowCompanyName, .IsShow_AddresType = True, .IsAutoComplete_CompanyName = True, .IsAutoComplete_LastName = True}
         Return Run_Modal(Sub() result = _AddressEntry.AddressEntry_ShowForm(props, Path.Combine(folder, "RaldeVia.mdb"), Path.Combine(folder, "ZipCodes.mdb"), obj, True), steps).ToArray()
     End Function
 
@@ -104,7 +105,7 @@ Public Class AddressEntryTests
     End Sub
 
     <Fact>
-    Public Sub ZipWithSeveralCities_ShowsTheList_AndAClickFillsTheBoxes()
+    Public Sub ZipWithSeveralCities_ShowsTheList_AClickFillsTheBoxes_AndAnotherZipIsLookedUp()
         Show(New _baseContact,
             Sub(f)
                 Dim form = CType(f, AddressEntry)
@@ -116,6 +117,9 @@ Public Class AddressEntryTests
                 Raise(form.lvCityZip, "Click", EventArgs.Empty)
                 Assert.Equal({"Coast Guard Island", "CA"}, {form.txtCity.Text, form.txtState.Text})
                 Assert.False(form.lvCityZip.Visible)
+                form.txtZip.Text = "13502"
+                Raise(form.txtZip, "KeyUp", New KeyEventArgs(Keys.D2))
+                Assert.Equal({"Utica", "NY"}, {form.txtCity.Text, form.txtState.Text})
                 form.cmdCancel.PerformClick()
             End Sub)
         Assert.False(result)
@@ -185,6 +189,17 @@ Public Class AddressEntryTests
                 Assert.Contains("Acme Corp", form.txtCompanyName.AutoCompleteCustomSource.Cast(Of String))
                 Assert.Contains("Acme", form.txtLastName.AutoCompleteCustomSource.Cast(Of String))
                 Assert.Contains("Utica", form.txtCity.AutoCompleteCustomSource.Cast(Of String))
+                form.cmdCancel.PerformClick()
+            End Sub)
+
+        ' With the company box hidden, the last-name autocomplete loads the matches itself.
+        isShowCompanyName = False
+        Show(New _baseContact,
+            Sub(f)
+                Dim form = CType(f, AddressEntry)
+                form.txtLastName.Text = "Acme"
+                Raise(form.picSearchLName, "Click", EventArgs.Empty)
+                Assert.Equal("Address Matches (1):", form.grbAddressMatches.Text)
                 form.cmdCancel.PerformClick()
             End Sub)
     End Sub
