@@ -178,12 +178,8 @@ Public Class DropOffCompensation_Setup
                 Informational("Successful !!!", "Saved!")
 
                 ' After a good save, every previous package is rewritten too, once the user
-                ' confirms as cmdUpdate asks.
-                If Windows.Forms.DialogResult.Yes = Questional("All Compensations for the Previous Packages will be Updated. Continue?", "Update?") Then
-                    If update_CarrierCompensation() Then
-                        Informational("Previous Package Compensations were updated Successfully !!!", "Updated!")
-                    End If
-                End If
+                ' confirms cmdUpdate's question.
+                cmdUpdate_Click(sender, e)
             End If
 
         Catch ex As Exception
