@@ -83,8 +83,7 @@ Public Class DropOffCompensation_Setup
                 ' Val reads only the leading number and stops at the first character it can't
                 ' parse, so "abc" becomes 0 and "1,250.00" becomes 1. Example: "$2.5" gives 2.5,
                 ' which is shown as "$2.50".
-                Dim num As Double = Val(txt.Text.Replace("$", ""))
-                txt.Text = num.ToString("C")
+                txt.Text = Val(txt.Text.Replace("$", "")).ToString("C")
             End If
         Catch ex As Exception
             ' On failure the box keeps whatever the user typed.

@@ -99,9 +99,7 @@ Public Class DropOffReports
         '
         cmbCarrier.Items.Add("DHL")
         '
-        Dim CarrierOther As String = My.Settings.CarrierOther
-        '
-        cmbCarrier.Items.Add(CarrierOther)
+        cmbCarrier.Items.Add(My.Settings.CarrierOther)
         '
     End Sub
     '

@@ -10,11 +10,8 @@ Public Class SelectCarrier
 
     Private ReadOnly Property SelectedCarrier() As String
         Get
-            ' True as the Select Case test picks the first Case whose button is checked.
-            Dim blnResults As Boolean = True
-
             '   Test checked radio buttons
-            Select Case blnResults
+            Select Case True
                 Case optDHL.Checked : Return optDHL.Text
                 Case optFedExAir.Checked : Return optFedExAir.Text
                 Case optFedExGround.Checked : Return optFedExGround.Text
