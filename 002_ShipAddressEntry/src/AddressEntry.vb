@@ -34,8 +34,7 @@ Public Class AddressEntry
     ''' </summary>
     <STAThread()> _
     Public Shared Sub Main()
-        Dim objForm = New AddressEntry
-        Application.Run(objForm)
+        Application.Run(New AddressEntry)
     End Sub
 
     Private Sub AddressEntry_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -174,7 +173,6 @@ Public Class AddressEntry
     End Function
 
     Private Function load_Contact(ByVal obj As _baseContact) As Boolean
-        Dim dreader As DbDataReader = Nothing
         clear_Form()
 
         If 0 < obj.ContactID Then
@@ -710,8 +708,7 @@ Public Class AddressEntry
 
     Private Sub lvCityZip_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvCityZip.Click
         Try
-            Dim lvItem As ListViewItem = lvCityZip.SelectedItems(0)
-            lvCityZip.Visible = Not list_SelectItem(lvItem)
+            lvCityZip.Visible = Not list_SelectItem(lvCityZip.SelectedItems(0))
         Catch ex As Exception
             _MsgBox.ErrorMessage(ex, "Failed to select City and State from the list...", "")
         End Try
@@ -1116,8 +1113,7 @@ Public Class AddressEntry
     Private Sub lvCityZip_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvCityZip.KeyDown
         Try
             If Keys.Return = e.KeyCode Then
-                Dim lvItem As ListViewItem = lvCityZip.SelectedItems(0)
-                lvCityZip.Visible = Not list_SelectItem(lvItem)
+                lvCityZip.Visible = Not list_SelectItem(lvCityZip.SelectedItems(0))
 
                 If objFormProperties.IsShow_AddressMatches Then
                 End If

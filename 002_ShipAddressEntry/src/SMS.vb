@@ -118,8 +118,7 @@ Public Class SMS
             ' SelectedItem is Nothing when the typed text matches no list item, so the domain is
             ' left as it was.
             If cmbCellCarrier.SelectedItem IsNot Nothing Then
-                Dim selectedCarrier As _CellCarrierNumberDomain = CType(cmbCellCarrier.SelectedItem, _CellCarrierNumberDomain)
-                txtCellDomain.Text = selectedCarrier.CellDomain
+                txtCellDomain.Text = CType(cmbCellCarrier.SelectedItem, _CellCarrierNumberDomain).CellDomain
             End If
         Catch ex As Exception
             ErrorMessage(ex, "Failed to populate Domain...")

@@ -142,7 +142,7 @@ Public Class AddressEntryTests
 
     <Fact>
     Public Sub Search_FiltersTheMatches_ClickFills_EnterOnASingleMatchLoads_DoubleClickSelects()
-        Dim acme = Seed("Acme Corp", "1 Main St", "Utica", "13502", "315-555-0100")
+        Seed("Acme Corp", "1 Main St", "Utica", "13502", "315-555-0100")
         Dim zenith = Seed("Zenith Co", "9 Elm St", "Alameda", "94501", "510-555-0100")
         Dim obj As New _baseContact
         Show(obj,
