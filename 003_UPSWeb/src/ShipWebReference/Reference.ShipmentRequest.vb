@@ -8,7 +8,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-'The rest of the ShipService proxy (Reference.vb and Reference.2.vb): the request, response and
+'The rest of the ShipService proxy (Reference.vb and Reference.ShipmentServiceOptions.vb): the request, response and
 'header types it names, with only the members the program sends and reads.
 Namespace ShipWebReference
     
