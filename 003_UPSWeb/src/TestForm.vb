@@ -405,7 +405,7 @@ Public Class TestForm
             ' Taken from the customs value assigned above, so that assignment must come first.
             .Item_UnitPrice = .Item_CustomsValue
             .Item_UnitsOfMeasure = "EA"
-            .Item_Weight = CDbl("1")
+            .Item_Weight = 1
             .Item_WeightUnits = "LBS"
         End With
         Return obj
@@ -413,9 +413,9 @@ Public Class TestForm
     Private Sub cmdVoid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVoid.Click
 
         Dim upsSetup As UPSSetupData = Me.Init_UPSSetupData()
-        Dim ShipperNumber As String = "<UPS_TRACKING_NUMBER>"
+        Dim ShipmentNumber As String = "<UPS_TRACKING_NUMBER>"
         Dim TrackingNumber As String = "<UPS_TRACKING_NUMBER>"
-        If _UPSWeb.Process_VoidAPackage(upsSetup, ShipperNumber, TrackingNumber) Then
+        If _UPSWeb.Process_VoidAPackage(upsSetup, ShipmentNumber, TrackingNumber) Then
             MsgBox("Voided!", MsgBoxStyle.Information)
         End If
     End Sub

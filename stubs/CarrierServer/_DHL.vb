@@ -26,7 +26,7 @@ Module _DHL
     End Function
 
     Private Function Fault(ByRef status As Integer, ByVal message As String) As String
-        status = 500
+        status = Net.HttpStatusCode.InternalServerError
         Return Envelope(New XElement(soap + "Fault", New XElement("faultcode", "soap:Client"), New XElement("faultstring", message)))
     End Function
 

@@ -17,7 +17,7 @@ Module _Server
 
         Do
             Dim context As HttpListenerContext = listener.GetContext()
-            Dim status As Integer = 200
+            Dim status As Integer = HttpStatusCode.OK
             Dim answerText As String
             Try
                 Dim body As String = New StreamReader(context.Request.InputStream, Encoding.UTF8).ReadToEnd()
@@ -28,11 +28,11 @@ Module _Server
                     Case "ups" : answerText = _UPS.Answer(path, body, status)
                     Case "dhl" : answerText = _DHL.Answer(path, body, status)
                     Case Else
-                        status = 404
+                        status = HttpStatusCode.NotFound
                         answerText = "No service at " & path
                 End Select
             Catch ex As Exception
-                status = 500
+                status = HttpStatusCode.InternalServerError
                 answerText = ex.Message
             End Try
             Console.WriteLine("{0} {1} -> {2}", context.Request.HttpMethod, context.Request.Url.AbsolutePath, status)

@@ -220,7 +220,7 @@ Module _UPS
     End Function
 
     Private Function Fault(ByRef status As Integer, ByVal code As String, ByVal text As String) As String
-        status = 500
+        status = Net.HttpStatusCode.InternalServerError
         Return New XElement(soap + "Envelope", New XAttribute(XNamespace.Xmlns + "soapenv", soap),
             New XElement(soap + "Body", New XElement(soap + "Fault",
                 New XElement("faultcode", "soapenv:Client"),
