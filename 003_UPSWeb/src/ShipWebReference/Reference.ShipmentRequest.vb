@@ -8,8 +8,8 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-'The rest of the ShipService proxy (Reference.vb and Reference.ShipmentServiceOptions.vb): the request, response and
-'header types it names, with only the members the program sends and reads.
+'The rest of the ShipService proxy (Reference.vb and Reference.ShipmentServiceOptions.vb): the
+'request, response and header types it names, with only the members the program sends and reads.
 Namespace ShipWebReference
     
     ''' <summary>
